@@ -121,7 +121,7 @@ Public Class jTabControl
         ''' <summary>
         ''' Returns the first page whose Name matches ignoring case, or Nothing.
         ''' </summary>
-        Public Overloads ReadOnly Property Item(name As String) As jTabPage
+        Default Public Overloads ReadOnly Property Item(name As String) As jTabPage
             Get
                 For index As Integer = 0 To innerCol.Count - 1
                     If String.Equals(innerCol.Item(index).Name, name, StringComparison.OrdinalIgnoreCase) Then
