@@ -52,7 +52,7 @@ Public Class DayZeroCalculations
             Me.Cu = UnitConverter.ConvertChemicalUnit(.CuConcentration, .SpecificGravity, .MetalUnit, ChemicalUnit.mgPL)
             Me.Ni = UnitConverter.ConvertChemicalUnit(.NiConcentration, .SpecificGravity, .MetalUnit, ChemicalUnit.mgPL)
             Me.Mn = UnitConverter.ConvertChemicalUnit(.MnConcentration, .SpecificGravity, .MetalUnit, ChemicalUnit.mgPL)
-            Me.NaClMolarity = Me.NaClGPL / Chemistry.MolarMass(ChemicalElement.Na)
+            Me.NaClMolarity = Me.NaClGPL / Chemistry.MolarMass(ChemicalElement.NaCl)
             Me.pH = CalculatepH(Me.NaOHGPL / Chemistry.MolarMass(ChemicalElement.NaOH))
         End With
     End Sub

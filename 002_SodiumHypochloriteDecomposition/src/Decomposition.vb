@@ -25,7 +25,7 @@ Public Class Decomposition
 
     Public ReadOnly Property NaClGPL As Decimal
         Get
-            Return Me.NaClMolarity * Me.MolarMassTable(ChemicalElement.Na)
+            Return Me.NaClMolarity * Me.MolarMassTable(ChemicalElement.NaCl)
         End Get
     End Property
 

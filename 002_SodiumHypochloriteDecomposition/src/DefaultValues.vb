@@ -65,34 +65,34 @@ Public Class DefaultValues
             Next
         Next
 
-        With Metals(BleachTypes.NaOH)(BleachQuality.Filtered)
+        With Metals(BleachTypes.ConcHSLS)(BleachQuality.Filtered)
             .Add(ChemicalElement.Nickel, 10)
             .Add(ChemicalElement.Manganese, 500)
             .Add(ChemicalElement.Iron, 500)
             .Add(ChemicalElement.Copper, 10)
-            Metals(BleachTypes.NaOH)(BleachQuality.Filtered) = Metals(BleachTypes.NaOH)(BleachQuality.Filtered)
+            Metals(BleachTypes.ConcHSLS)(BleachQuality.Filtered) = Metals(BleachTypes.ConcHSLS)(BleachQuality.Filtered)
         End With
-        With Metals(BleachTypes.NaOH)(BleachQuality.NonFiltered)
+        With Metals(BleachTypes.ConcHSLS)(BleachQuality.NonFiltered)
             .Add(ChemicalElement.Nickel, 400)
             .Add(ChemicalElement.Manganese, 500)
             .Add(ChemicalElement.Iron, 1000)
             .Add(ChemicalElement.Copper, 50)
-            Metals(BleachTypes.NaOH)(BleachQuality.NonFiltered) = Metals(BleachTypes.NaOH)(BleachQuality.NonFiltered)
+            Metals(BleachTypes.ConcHSLS)(BleachQuality.NonFiltered) = Metals(BleachTypes.ConcHSLS)(BleachQuality.NonFiltered)
         End With
 
-        With Metals(BleachTypes.NaCl)(BleachQuality.Filtered)
+        With Metals(BleachTypes.DilutedHSLS)(BleachQuality.Filtered)
             .Add(ChemicalElement.Nickel, 10)
             .Add(ChemicalElement.Manganese, 500)
             .Add(ChemicalElement.Iron, 500)
             .Add(ChemicalElement.Copper, 10)
-            Metals(BleachTypes.NaOH)(BleachQuality.Filtered) = Metals(BleachTypes.NaCl)(BleachQuality.Filtered)
+            Metals(BleachTypes.ConcHSLS)(BleachQuality.Filtered) = Metals(BleachTypes.DilutedHSLS)(BleachQuality.Filtered)
         End With
-        With Metals(BleachTypes.NaCl)(BleachQuality.NonFiltered)
+        With Metals(BleachTypes.DilutedHSLS)(BleachQuality.NonFiltered)
             .Add(ChemicalElement.Nickel, 400)
             .Add(ChemicalElement.Manganese, 500)
             .Add(ChemicalElement.Iron, 1000)
             .Add(ChemicalElement.Copper, 50)
-            Metals(BleachTypes.NaOH)(BleachQuality.NonFiltered) = Metals(BleachTypes.NaCl)(BleachQuality.NonFiltered)
+            Metals(BleachTypes.ConcHSLS)(BleachQuality.NonFiltered) = Metals(BleachTypes.DilutedHSLS)(BleachQuality.NonFiltered)
         End With
 
         With Metals(BleachTypes.Traditional)(BleachQuality.Filtered)
@@ -152,12 +152,12 @@ Public Class DefaultValues
         ' This runs after the loop because it needs both the NaCl and the NaOH entries. The NaCl
         ' entry's other concentrations are overwritten with values derived from the NaOH entry's
         ' concentrations, using its NaOCl concentration and the NaCl entry's NaOCl concentration.
-        Dim dilutionFactor As Decimal = ValuesByBleachType(BleachTypes.NaCl).NaOClConcentration
-        With ValuesByBleachType(BleachTypes.NaOH)
-            ValuesByBleachType(BleachTypes.NaCl).NaClConcentration = Chemistry.CalculateDilutedGPL(.NaClConcentration, .NaOClConcentration, dilutionFactor)
-            ValuesByBleachType(BleachTypes.NaCl).NaOHConcentration = Chemistry.CalculateDilutedGPL(.NaOHConcentration, .NaOClConcentration, dilutionFactor)
-            ValuesByBleachType(BleachTypes.NaCl).NaClO3Concentration = Chemistry.CalculateDilutedGPL(.NaClO3Concentration, .NaOClConcentration, dilutionFactor)
-            ValuesByBleachType(BleachTypes.NaCl).NaClO4Concentration = Chemistry.CalculateDilutedGPL(.NaClO4Concentration, .NaOClConcentration, dilutionFactor)
+        Dim dilutionFactor As Decimal = ValuesByBleachType(BleachTypes.DilutedHSLS).NaOClConcentration
+        With ValuesByBleachType(BleachTypes.ConcHSLS)
+            ValuesByBleachType(BleachTypes.DilutedHSLS).NaClConcentration = Chemistry.CalculateDilutedGPL(.NaClConcentration, .NaOClConcentration, dilutionFactor)
+            ValuesByBleachType(BleachTypes.DilutedHSLS).NaOHConcentration = Chemistry.CalculateDilutedGPL(.NaOHConcentration, .NaOClConcentration, dilutionFactor)
+            ValuesByBleachType(BleachTypes.DilutedHSLS).NaClO3Concentration = Chemistry.CalculateDilutedGPL(.NaClO3Concentration, .NaOClConcentration, dilutionFactor)
+            ValuesByBleachType(BleachTypes.DilutedHSLS).NaClO4Concentration = Chemistry.CalculateDilutedGPL(.NaClO4Concentration, .NaOClConcentration, dilutionFactor)
         End With
 
 

@@ -43,11 +43,11 @@ Partial Public Class Form1
         EnableDisableControls(_formState)
     End Sub
     Private Function ShouldTextboxBeEnabled(ByVal bt As BleachTypes, ByVal isPanelEnabled As Boolean, ByVal ctrl As jDecompTextbox) As Boolean
-        ' In an enabled panel other than NoBleach, a chemical box is enabled only for metals and
-        ' NaClO4. Other boxes follow the panel.
-        If isPanelEnabled AndAlso bt <> BleachTypes.NoBleach AndAlso TypeOf ctrl Is jChemicalTextbox Then
+        ' In an enabled panel other than ConcHSLS, a chemical box is enabled only for metals and
+        ' NaOCl. Other boxes follow the panel.
+        If isPanelEnabled AndAlso bt <> BleachTypes.ConcHSLS AndAlso TypeOf ctrl Is jChemicalTextbox Then
             Dim chemCtrl As jChemicalTextbox = DirectCast(ctrl, jChemicalTextbox)
-            If chemCtrl.IsMetalElement OrElse chemCtrl.Chemical = ChemicalElement.NaClO4 Then
+            If chemCtrl.IsMetalElement OrElse chemCtrl.Chemical = ChemicalElement.NaOCl Then
                 Return True
             Else
                 Return False
@@ -66,11 +66,11 @@ Partial Public Class Form1
                     Dim txtbox As jChemicalTextbox = DirectCast(ctrl, jChemicalTextbox)
                     Select Case txtbox.Chemical
                         Case ChemicalElement.Fe, ChemicalElement.Mn, ChemicalElement.Cu, ChemicalElement.Ni
-                            ' Metal boxes are always editable on the NoBleach panel and never on
+                            ' Metal boxes are always editable on the ConcHSLS panel and never on
                             ' the DilutedHSLS panel. Other panels allow edits only while their
                             ' IsManualInput box is checked. Such a panel must contain that
                             ' CheckBox, or .Checked fails on Nothing.
-                            ctrl.Enabled = (pnl.BleachType = BleachTypes.NoBleach OrElse (pnl.BleachType <> BleachTypes.DilutedHSLS AndAlso DirectCast(pnl.FindCtrl("IsManualInput"), CheckBox).Checked))
+                            ctrl.Enabled = (pnl.BleachType = BleachTypes.ConcHSLS OrElse (pnl.BleachType <> BleachTypes.DilutedHSLS AndAlso DirectCast(pnl.FindCtrl("IsManualInput"), CheckBox).Checked))
                     End Select
                 End If
             End If
@@ -238,17 +238,17 @@ Partial Public Class Form1
         Dim pnlBT = GetParent(sender)
         Dim bt As BleachTypes = pnlBT.BleachType
         Dim ctrl = DirectCast(sender, jDecompTextbox)
-        ' An edit in a NoBleach box recalculates the HSLS specific gravity and the diluted HSLS
+        ' An edit in a ConcHSLS box recalculates the HSLS specific gravity and the diluted HSLS
         ' values, but only when that box is valid.
-        If bt = BleachTypes.NoBleach Then
+        If bt = BleachTypes.ConcHSLS Then
             If IsValid(bt, ctrl) Then
                 Dim ui As New UserInput
-                ui.SetPropertyValues(BleachTypes.NoBleach)
-                pnlHSLS.FindCtrl("SpecificGravity").Value = SpecificGravityCalculator.CalculateSG(BleachTypes.NoBleach, ui.NaOClConcentration, ui.NaOClUnit)
+                ui.SetPropertyValues(BleachTypes.ConcHSLS)
+                pnlHSLS.FindCtrl("SpecificGravity").Value = SpecificGravityCalculator.CalculateSG(BleachTypes.ConcHSLS, ui.NaOClConcentration, ui.NaOClUnit)
                 AutoInput.UpdateDilutedHSLSValues()
             End If
         End If
-        ' Validates the edited box for every bleach type, so NoBleach boxes are validated a second
+        ' Validates the edited box for every bleach type, so ConcHSLS boxes are validated a second
         ' time.
         IsValid(bt, ctrl)
     End Sub
@@ -354,13 +354,13 @@ Partial Public Class Form1
     End Function
     Private Overloads Function IsAutoInputCtrl(bt As BleachTypes, ctrl As jChemicalTextbox) As Boolean
         Select Case bt
-            Case BleachTypes.NoBleach
+            Case BleachTypes.ConcHSLS
                 Return True
             Case BleachTypes.DilutedHSLS
-                Return (ctrl.Chemical = ChemicalElement.NaClO4)
+                Return (ctrl.Chemical = ChemicalElement.NaOCl)
             Case BleachTypes.Traditional
                 Select Case ctrl.Chemical
-                    Case ChemicalElement.Cu, ChemicalElement.NaClO4, ChemicalElement.Ni, ChemicalElement.Mn
+                    Case ChemicalElement.Cu, ChemicalElement.NaOCl, ChemicalElement.Ni, ChemicalElement.Mn
                         Return True
                 End Select
         End Select
@@ -404,7 +404,7 @@ Partial Public Class Form1
         Next
         ' Re-attaches validation to the HSLS NaClO4 box, which the preceding removal may have
         ' stripped.
-        AddHandler pnlHSLS.FindCtrl(ChemicalElement.NaClO4).TextChanged, AddressOf textbox_TextChanged
+        AddHandler pnlHSLS.FindCtrl(ChemicalElement.NaOCl).TextChanged, AddressOf textbox_TextChanged
     End Sub
     Public Sub RemoveAutoInputHandlers(bt As BleachTypes)
         For Each ctrl In GetPanel(bt).BleachControls.OfType(Of jDecompTextbox)

@@ -183,8 +183,8 @@ Partial Public Class Form1
         For Each seriesIndex As Integer In MasterDictionary.Keys
             For Each keyValue In MasterDictionary(seriesIndex)
                 Dim bt As BleachTypes = keyValue.Key
-                ' NotSet entries and unchecked series get no table or combo item.
-                If Not bt = BleachTypes.NotSet Then
+                ' ConcHSLS entries and unchecked series get no table or combo item.
+                If Not bt = BleachTypes.ConcHSLS Then
                     If keyValue.Value.UserInput.IsChecked = True Then
                         Dim bleachDictionary As Dictionary(Of Integer, DecompOutput) = keyValue.Value.Output
                         keyValue.Value.Output = UnitConverter.ConvertToSelectedUnits(keyValue.Value.CalculationsByDay, keyValue.Value.UserInput.SpecificGravity)
@@ -382,7 +382,7 @@ Partial Public Class Form1
 
     Public Sub PopulateLabelsList()
         For Each bt As BleachTypes In [Enum].GetValues(GetType(BleachTypes))
-            ' Every BleachTypes value, NotSet included, needs a panel that holds a
+            ' Every BleachTypes value, ConcHSLS included, needs a panel that holds a
             ' TableLayoutPanel. Otherwise GetPanel returns Nothing or First throws.
             For Each lbl As Label In GetPanel(bt).Controls.OfType(Of TableLayoutPanel).First.Controls.OfType(Of Label)
                 AddLabelToList(lbl)

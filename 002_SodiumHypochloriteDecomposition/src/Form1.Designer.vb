@@ -351,7 +351,7 @@ Partial Class Form1
         '
         Me.chkDilutedHSLS.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.chkDilutedHSLS.AutoSize = True
-        Me.chkDilutedHSLS.BleachType = BleachDecompControlLibrary.BleachTypes.HSLS
+        Me.chkDilutedHSLS.BleachType = BleachDecompControlLibrary.BleachTypes.DilutedHSLS
         Me.chkDilutedHSLS.Checked = True
         Me.chkDilutedHSLS.CheckState = System.Windows.Forms.CheckState.Checked
         Me.chkDilutedHSLS.FlatStyle = System.Windows.Forms.FlatStyle.System
@@ -372,7 +372,7 @@ Partial Class Form1
         Me.pnlTrad.AutoSize = True
         Me.pnlTrad.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.pnlTrad.BackColor = System.Drawing.SystemColors.ControlLightLight
-        Me.pnlTrad.BleachType = BleachDecompControlLibrary.BleachTypes.Trad
+        Me.pnlTrad.BleachType = BleachDecompControlLibrary.BleachTypes.Traditional
         Me.pnlTrad.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.pnlTrad.Controls.Add(Me.TableLayoutPanel3)
         Me.pnlTrad.Location = New System.Drawing.Point(778, 74)
@@ -751,7 +751,7 @@ Partial Class Form1
         '
         Me.pnlDilutedHSLS.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.pnlDilutedHSLS.BackColor = System.Drawing.SystemColors.ControlLightLight
-        Me.pnlDilutedHSLS.BleachType = BleachDecompControlLibrary.BleachTypes.HSLS
+        Me.pnlDilutedHSLS.BleachType = BleachDecompControlLibrary.BleachTypes.DilutedHSLS
         Me.pnlDilutedHSLS.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.pnlDilutedHSLS.Controls.Add(Me.TableLayoutPanel2)
         Me.pnlDilutedHSLS.Location = New System.Drawing.Point(321, 74)
@@ -1121,7 +1121,7 @@ Partial Class Form1
         Me.pnlHSLS.AutoSize = True
         Me.pnlHSLS.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.pnlHSLS.BackColor = System.Drawing.SystemColors.ControlLightLight
-        Me.pnlHSLS.BleachType = BleachDecompControlLibrary.BleachTypes.HSLS_Hypo
+        Me.pnlHSLS.BleachType = BleachDecompControlLibrary.BleachTypes.ConcHSLS
         Me.pnlHSLS.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.pnlHSLS.Controls.Add(Me.TableLayoutPanel4)
         Me.pnlHSLS.Location = New System.Drawing.Point(66, 74)
@@ -1315,7 +1315,7 @@ Partial Class Form1
         'chkTraditional
         '
         Me.chkTraditional.AutoSize = True
-        Me.chkTraditional.BleachType = BleachDecompControlLibrary.BleachTypes.Trad
+        Me.chkTraditional.BleachType = BleachDecompControlLibrary.BleachTypes.Traditional
         Me.chkTraditional.Checked = True
         Me.chkTraditional.CheckState = System.Windows.Forms.CheckState.Checked
         Me.chkTraditional.FlatStyle = System.Windows.Forms.FlatStyle.System

@@ -86,7 +86,7 @@ Public Class InputValidation
             Case chemical.NaClo4
                 Return DefaultUnits.NaClO4
 
-            Case chemical.Ironppm, chemical.Aluminumppm, chemical.Manganeseppm, chemical.Copperppm
+            Case chemical.Fe, chemical.Ni, chemical.Mn, chemical.Cu
                 Return DefaultUnits.Metals
 
             Case Else
@@ -99,7 +99,7 @@ Public Class InputValidation
             Case chemical.NaClo4
                 Return SelectedUnits.NaClO4
 
-            Case chemical.Ironppm, chemical.Aluminumppm, chemical.Manganeseppm, chemical.Copperppm
+            Case chemical.Fe, chemical.Ni, chemical.Mn, chemical.Cu
                 Return SelectedUnits.Metals
 
             Case Else
@@ -236,17 +236,17 @@ Public Class InputValidation
 
         SGMinMax = New Dictionary(Of BleachTypes, Decimal())
         ' Index 0 is the minimum and 1 the maximum, matching MIN and MAX.
-        SGMinMax.Add(BleachTypes.HighStrengthTrad, {1.0, 1.4}) '1-1.4
-        SGMinMax.Add(BleachTypes.OxyGenerated, {1.0, 1.4}) '1-1.4
-        SGMinMax.Add(BleachTypes.Dialyzed, {1.056, 1.274}) '1.056-1.274
+        SGMinMax.Add(BleachTypes.ConcHSLS, {1.0, 1.4}) '1-1.4
+        SGMinMax.Add(BleachTypes.DilutedHSLS, {1.0, 1.4}) '1-1.4
+        SGMinMax.Add(BleachTypes.Traditional, {1.056, 1.274}) '1.056-1.274
 
         ChemicalMinMaxGPL = New Dictionary(Of BleachTypes, Dictionary(Of ChemicalElement, Decimal()))
         For Each bleach As BleachTypes In System.Enum.GetValues(GetType(BleachTypes))
             ChemicalMinMaxGPL.Add(bleach, New Dictionary(Of ChemicalElement, Decimal()))
 
-            Dim chemicals() As ChemicalElement = {ChemicalElement.NaOCl, ChemicalElement.Chloride, ChemicalElement.NaCLO3, _
-                ChemicalElement.CLO2, ChemicalElement.NaClo4, ChemicalElement.ManganesePPM, ChemicalElement.AluminumPPM, _
-                ChemicalElement.IronPPM, ChemicalElement.CopperPPM}
+            Dim chemicals() As ChemicalElement = {ChemicalElement.NaOCl, ChemicalElement.NaCl, ChemicalElement.NaCLO3, _
+                ChemicalElement.NaOH, ChemicalElement.NaClo4, ChemicalElement.Mn, ChemicalElement.Ni, _
+                ChemicalElement.Fe, ChemicalElement.Cu}
 
             For Each chemical As ChemicalElement In chemicals
                 ' Each chemical gets a {0, 0} pair so every bleach/chemical key exists before the
@@ -257,37 +257,37 @@ Public Class InputValidation
 
         PopulateTemperatureMinMaxDictionary()
 
-        ChemicalMinMaxGPL(BleachTypes.HighStrengthTrad)(ChemicalElement.NaOCl) = {31, 500}
-        ChemicalMinMaxGPL(BleachTypes.OxyGenerated)(ChemicalElement.NaOCl) = {31, 500}
-        ChemicalMinMaxGPL(BleachTypes.Dialyzed)(ChemicalElement.NaOCl) = {31.35, 209.58}
+        ChemicalMinMaxGPL(BleachTypes.ConcHSLS)(ChemicalElement.NaOCl) = {31, 500}
+        ChemicalMinMaxGPL(BleachTypes.DilutedHSLS)(ChemicalElement.NaOCl) = {31, 500}
+        ChemicalMinMaxGPL(BleachTypes.Traditional)(ChemicalElement.NaOCl) = {31.35, 209.58}
 
-        ChemicalMinMaxGPL(BleachTypes.HighStrengthTrad)(ChemicalElement.Chloride) = {1, 500}
-        ChemicalMinMaxGPL(BleachTypes.OxyGenerated)(ChemicalElement.Chloride) = {1, 500}
-        ChemicalMinMaxGPL(BleachTypes.Dialyzed)(ChemicalElement.Chloride) = {1, 180}
+        ChemicalMinMaxGPL(BleachTypes.ConcHSLS)(ChemicalElement.NaCl) = {1, 500}
+        ChemicalMinMaxGPL(BleachTypes.DilutedHSLS)(ChemicalElement.NaCl) = {1, 500}
+        ChemicalMinMaxGPL(BleachTypes.Traditional)(ChemicalElement.NaCl) = {1, 180}
 
-        ChemicalMinMaxGPL(BleachTypes.HighStrengthTrad)(ChemicalElement.NaCLO3) = {1, 500}
-        ChemicalMinMaxGPL(BleachTypes.OxyGenerated)(ChemicalElement.NaCLO3) = {1, 500}
-        ChemicalMinMaxGPL(BleachTypes.Dialyzed)(ChemicalElement.NaCLO3) = {0.4, 20}
+        ChemicalMinMaxGPL(BleachTypes.ConcHSLS)(ChemicalElement.NaCLO3) = {1, 500}
+        ChemicalMinMaxGPL(BleachTypes.DilutedHSLS)(ChemicalElement.NaCLO3) = {1, 500}
+        ChemicalMinMaxGPL(BleachTypes.Traditional)(ChemicalElement.NaCLO3) = {0.4, 20}
 
-        ChemicalMinMaxGPL(BleachTypes.HighStrengthTrad)(ChemicalElement.CLO2) = {0, 50}
-        ChemicalMinMaxGPL(BleachTypes.OxyGenerated)(ChemicalElement.CLO2) = {0, 50}
-        ChemicalMinMaxGPL(BleachTypes.Dialyzed)(ChemicalElement.CLO2) = {0, 20}
+        ChemicalMinMaxGPL(BleachTypes.ConcHSLS)(ChemicalElement.NaOH) = {0, 50}
+        ChemicalMinMaxGPL(BleachTypes.DilutedHSLS)(ChemicalElement.NaOH) = {0, 50}
+        ChemicalMinMaxGPL(BleachTypes.Traditional)(ChemicalElement.NaOH) = {0, 20}
 
-        ChemicalMinMaxGPL(BleachTypes.HighStrengthTrad)(ChemicalElement.ManganesePPM) = {0, 750}
-        ChemicalMinMaxGPL(BleachTypes.OxyGenerated)(ChemicalElement.ManganesePPM) = {0, 750}
-        ChemicalMinMaxGPL(BleachTypes.Dialyzed)(ChemicalElement.ManganesePPM) = {0, 750}
+        ChemicalMinMaxGPL(BleachTypes.ConcHSLS)(ChemicalElement.Mn) = {0, 750}
+        ChemicalMinMaxGPL(BleachTypes.DilutedHSLS)(ChemicalElement.Mn) = {0, 750}
+        ChemicalMinMaxGPL(BleachTypes.Traditional)(ChemicalElement.Mn) = {0, 750}
 
-        ChemicalMinMaxGPL(BleachTypes.HighStrengthTrad)(ChemicalElement.AluminumPPM) = {0, 750}
-        ChemicalMinMaxGPL(BleachTypes.OxyGenerated)(ChemicalElement.AluminumPPM) = {0, 750}
-        ChemicalMinMaxGPL(BleachTypes.Dialyzed)(ChemicalElement.AluminumPPM) = {0, 750}
+        ChemicalMinMaxGPL(BleachTypes.ConcHSLS)(ChemicalElement.Ni) = {0, 750}
+        ChemicalMinMaxGPL(BleachTypes.DilutedHSLS)(ChemicalElement.Ni) = {0, 750}
+        ChemicalMinMaxGPL(BleachTypes.Traditional)(ChemicalElement.Ni) = {0, 750}
 
-        ChemicalMinMaxGPL(BleachTypes.HighStrengthTrad)(ChemicalElement.CopperPPM) = {0, 1750}
-        ChemicalMinMaxGPL(BleachTypes.OxyGenerated)(ChemicalElement.CopperPPM) = {0, 1750}
-        ChemicalMinMaxGPL(BleachTypes.Dialyzed)(ChemicalElement.CopperPPM) = {0, 1750}
+        ChemicalMinMaxGPL(BleachTypes.ConcHSLS)(ChemicalElement.Cu) = {0, 1750}
+        ChemicalMinMaxGPL(BleachTypes.DilutedHSLS)(ChemicalElement.Cu) = {0, 1750}
+        ChemicalMinMaxGPL(BleachTypes.Traditional)(ChemicalElement.Cu) = {0, 1750}
 
-        ChemicalMinMaxGPL(BleachTypes.HighStrengthTrad)(ChemicalElement.IronPPM) = {0, 3500}
-        ChemicalMinMaxGPL(BleachTypes.OxyGenerated)(ChemicalElement.IronPPM) = {0, 3500}
-        ChemicalMinMaxGPL(BleachTypes.Dialyzed)(ChemicalElement.IronPPM) = {0, 3500}
+        ChemicalMinMaxGPL(BleachTypes.ConcHSLS)(ChemicalElement.Fe) = {0, 3500}
+        ChemicalMinMaxGPL(BleachTypes.DilutedHSLS)(ChemicalElement.Fe) = {0, 3500}
+        ChemicalMinMaxGPL(BleachTypes.Traditional)(ChemicalElement.Fe) = {0, 3500}
     End Sub
 
     Public Sub ValidateCtrl(ByVal bleachType As BleachTypes, ByVal ctrl As jDecompTextbox)

@@ -2,12 +2,12 @@ Imports BleachDecompControlLibrary
 
 Public Class SpecificGravityCalculator
     ''' <summary>
-    ''' Traditional bleach has its own curves, and HSLS and NaturalBleach share one set. Any other
+    ''' Traditional bleach has its own curves, and DilutedHSLS and ConcHSLS share one set. Any other
     ''' bleach type returns 0 instead of throwing.
     ''' </summary>
     Public Shared Function CalculateSG(ByVal bleachType As BleachTypes, ByVal decNaOCl As Decimal, ByVal unit As NaOClUnit) As Decimal
         Select Case bleachType
-            Case BleachTypes.HSLS, BleachTypes.NaturalBleach
+            Case BleachTypes.DilutedHSLS, BleachTypes.ConcHSLS
                 Return CalculateHSLSSG(decNaOCl, unit)
             Case BleachTypes.Traditional
                 Return CalculateTraditionalSG(decNaOCl, unit)

@@ -70,10 +70,10 @@ Public Class UnitConverter
         convertNaOCl = decNaOCl
         While fromUnit > targetUnit
             Select Case fromUnit
-                Case NaOClUnit.NaOClWtPct : convertNaOCl = (convertNaOCl * Chemistry.MolarMass(ChemicalElement.Chlorine)) / Chemistry.MolarMass(ChemicalElement.NaOCl)
+                Case NaOClUnit.NaOClWtPct : convertNaOCl = (convertNaOCl * Chemistry.MolarMass(ChemicalElement.ChlorineGas)) / Chemistry.MolarMass(ChemicalElement.NaOCl)
                 Case NaOClUnit.Cl2WtPct : convertNaOCl *= decspecificGravity
                 Case NaOClUnit.TradePct : convertNaOCl *= 10
-                Case NaOClUnit.Cl2GPL : convertNaOCl = (convertNaOCl * Chemistry.MolarMass(ChemicalElement.NaOCl)) / Chemistry.MolarMass(ChemicalElement.Chlorine)
+                Case NaOClUnit.Cl2GPL : convertNaOCl = (convertNaOCl * Chemistry.MolarMass(ChemicalElement.NaOCl)) / Chemistry.MolarMass(ChemicalElement.ChlorineGas)
             End Select
             fromUnit -= 1
         End While
@@ -88,10 +88,10 @@ Public Class UnitConverter
         convertNaOCl = decNaOCl
         While fromUnit < targetUnit
             Select Case fromUnit
-                Case NaOClUnit.NaOClGPL : convertNaOCl = (convertNaOCl * Chemistry.MolarMass(ChemicalElement.Chlorine)) / Chemistry.MolarMass(ChemicalElement.NaOCl)
+                Case NaOClUnit.NaOClGPL : convertNaOCl = (convertNaOCl * Chemistry.MolarMass(ChemicalElement.ChlorineGas)) / Chemistry.MolarMass(ChemicalElement.NaOCl)
                 Case NaOClUnit.Cl2GPL : convertNaOCl /= 10
                 Case NaOClUnit.TradePct : convertNaOCl /= specificGravity
-                Case NaOClUnit.Cl2WtPct : convertNaOCl = (convertNaOCl * Chemistry.MolarMass(ChemicalElement.NaOCl)) / Chemistry.MolarMass(ChemicalElement.Chlorine)
+                Case NaOClUnit.Cl2WtPct : convertNaOCl = (convertNaOCl * Chemistry.MolarMass(ChemicalElement.NaOCl)) / Chemistry.MolarMass(ChemicalElement.ChlorineGas)
             End Select
             fromUnit += 1
         End While

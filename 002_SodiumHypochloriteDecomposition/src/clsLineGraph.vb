@@ -161,7 +161,7 @@ Public Class clsLineGraph
         For Each intRowNumber As Integer In Enumerable.Range(0, DT.Rows.Count)
             ' Each cell is converted to Decimal implicitly, so a DBNull or non-numeric cell throws
             ' here.
-            axisValues.Add(DT(intRowNumber)(colIndex))
+            axisValues.Add(DT.Rows(intRowNumber)(colIndex))
         Next
 
         Return axisValues.ToArray
@@ -198,8 +198,8 @@ Public Class clsLineGraph
             For Each bleachType As BleachTypes In MasterDictionary(intPage).Keys
                 Dim UserInput As UserInput = MasterDictionary(intPage)(bleachType).UserInput
 
-                ' Only studies that are checked and have a known bleach type are plotted.
-                If UserInput.IsChecked AndAlso UserInput.BleachType <> BleachTypes.Unknown Then
+                ' Only checked studies other than the concentrate are plotted.
+                If UserInput.IsChecked AndAlso UserInput.BleachType <> BleachTypes.ConcHSLS Then
                     For Each chemElement As SeriesName In ParsedGraphName
                         ' Get corresponding data table
                         Dim strTableName As String = Aliases.GetDataTableName(intPage, bleachType)
