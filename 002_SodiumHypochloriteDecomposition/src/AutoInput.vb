@@ -54,10 +54,10 @@ Public Class AutoInput
         Dim decNaOCl As Decimal
         Dim workingNaOClUnit As NaOClUnit = ui.NaOClUnit
         Dim decTemp As Decimal = UnitConverter.ConvertTemperature(ui.InitialTemperature, ui.TemperatureUnit, TemperatureUnit.Celsius)
-        ' NaOCl g/L and wt % inputs both use the wt % fits. Every other unit is converted to NaOCl
+        ' Both weight percents use the wt % fits. Every other unit is converted to NaOCl
         ' g/L and uses the g/L fits. The value is rounded to 2 places before fitting.
         Select Case workingNaOClUnit
-            Case NaOClUnit.NaOClGPL, NaOClUnit.NaOClWtPct
+            Case NaOClUnit.Cl2WtPct, NaOClUnit.NaOClWtPct
                 decNaOCl = Math.Round(UnitConverter.ConvertNaOClUnit(ui.NaOClConcentration, Decimal.Zero, ui.NaOClUnit, NaOClUnit.NaOClWtPct), 2)
                 workingNaOClUnit = NaOClUnit.NaOClWtPct
             Case Else
