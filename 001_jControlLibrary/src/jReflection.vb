@@ -74,10 +74,10 @@ Public Class jReflection
             If decInfoValue = 0 Then
                 lstValues.Add(objInfo.GetValue(obj).ToString())
             ElseIf decInfoValue < 0.0005D OrElse decInfoValue > 10000 Then
-                lstValues.Add(Format("{0:E}", CStr(objInfo.GetValue(obj))))
+                lstValues.Add(String.Format("{0:E}", objInfo.GetValue(obj)))
 
             Else
-                lstValues.Add(Format("{0:F5}", CStr(objInfo.GetValue(obj))))
+                lstValues.Add(String.Format("{0:F5}", objInfo.GetValue(obj)))
             End If
         Next
         Return lstValues.ToArray()
