@@ -149,7 +149,7 @@ Partial Public Class Form1
         Dim dt As New DataTable
         dt.TableName = Aliases.GetDataTableName(seriesIndex, bt)
         dt.Columns.Add("Day", GetType(Integer))
-        dt.Columns.Add("Temperature " + Aliases.GetTemperatureLabel(SelectedUnits.Temperature), GetType(Integer))
+        dt.Columns.Add("Temperature " + Aliases.GetTemperatureLabel(SelectedUnits.Temperature), GetType(Double))
         dt.Columns.Add(Aliases.GetNaOClLabel(SelectedUnits.NaOCl), GetType(Double))
         dt.Columns.Add("NaCl " + Aliases.GetChemicalUnitLabel(SelectedUnits.OtherElementsUnit), GetType(Double))
         dt.Columns.Add("NaClO3 " + Aliases.GetChemicalUnitLabel(SelectedUnits.OtherElementsUnit), GetType(Double))
@@ -493,7 +493,7 @@ Partial Public Class Form1
             End If
             lblStatus.Visible = True
             FormState = FormStates.Review
-            Graphs.GetGraph(cmbGraphs.Items.Item(0).ToString).UpdateGraph(MasterDictionary)
+            UpdateSelectedGraph()
         End If
     End Sub
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles Me.Load
