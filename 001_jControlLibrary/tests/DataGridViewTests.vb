@@ -1,3 +1,6 @@
+' Mono's WinForms is not safe to drive from several threads: the test classes run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 Public Class DataGridViewTests
     ''' <summary>
     ''' Reaches the grid's key handling as a key press does.
