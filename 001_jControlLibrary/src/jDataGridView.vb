@@ -11,6 +11,8 @@ Public Class jDataGridView
     Public Shadows Event DeleteKeyPressed(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
 
     Protected Overrides Function ProcessDataGridViewKey(e As KeyEventArgs) As Boolean
+        ' With no current row (an empty grid or no selection) neither event is raised.
+        If Me.CurrentRow Is Nothing Then Return MyBase.ProcessDataGridViewKey(e)
         Select Case e.KeyCode
             Case Keys.Delete
                 If Me.IsCurrentRowDirty = False AndAlso Me.HasErrors(Me.CurrentRow) = False Then

@@ -162,8 +162,8 @@ Public Class jTabControl
         End Sub
 
         Public Sub CopyTo(array() As jTabPage, arrayIndex As Integer) Implements ICollection(Of jTabPage).CopyTo
-            For i As Integer = arrayIndex To array.Count - 1
-                array(i) = innerCol.Item(i)
+            For i As Integer = 0 To innerCol.Count - 1
+                array(arrayIndex + i) = innerCol.Item(i)
             Next
         End Sub
 

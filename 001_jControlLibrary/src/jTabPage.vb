@@ -118,15 +118,14 @@ Public Class jTabPage
         Dim objControls As IEnumerable(Of IjControl) = Nothing
         Select Case searchBy
             Case CtrlSearchBy.ColumnName
-                ' Searches the _Controls cache directly, so Ctrls must have been read first to
-                ' fill it.
-                objControls = From objControl As IjControl In _Controls.OfType(Of IjControl) Where String.Equals(objControl.ColumnName, strValue, StringComparison.OrdinalIgnoreCase)
+                ' Searches the Ctrls cache, which is filled on first use.
+                objControls = From objControl As IjControl In Ctrls.OfType(Of IjControl) Where String.Equals(objControl.ColumnName, strValue, StringComparison.OrdinalIgnoreCase)
             Case CtrlSearchBy.Name
-                objControls = From objControl As IjControl In _Controls.OfType(Of IjControl) Where String.Equals(DirectCast(objControl, System.Windows.Forms.Control).Name, strValue, StringComparison.OrdinalIgnoreCase)
+                objControls = From objControl As IjControl In Ctrls.OfType(Of IjControl) Where String.Equals(DirectCast(objControl, System.Windows.Forms.Control).Name, strValue, StringComparison.OrdinalIgnoreCase)
             Case CtrlSearchBy.Tag
                 ' Compares the trimmed Tag text ignoring case, only for controls that pass
                 ' jClass.HasValidTag.
-                objControls = From objControl As IjControl In _Controls.OfType(Of IjControl) Where jClass.HasValidTag(objControl) AndAlso String.Equals(CStr(DirectCast(objControl, System.Windows.Forms.Control).Tag).Trim(), strValue, StringComparison.OrdinalIgnoreCase)
+                objControls = From objControl As IjControl In Ctrls.OfType(Of IjControl) Where jClass.HasValidTag(objControl) AndAlso String.Equals(CStr(DirectCast(objControl, System.Windows.Forms.Control).Tag).Trim(), strValue, StringComparison.OrdinalIgnoreCase)
             Case Else
                 Throw New NotImplementedException
         End Select

@@ -36,6 +36,11 @@ Public Class DataGridViewTests
             grid.Press(Keys.Delete)
             grid.Press(Keys.Escape)
             Assert.Equal({"Delete", "Escape"}, raised)
+            ' With no rows there is no current row, and neither key raises its event.
+            grid.Rows.Clear()
+            grid.Press(Keys.Delete)
+            grid.Press(Keys.Escape)
+            Assert.Equal({"Delete", "Escape"}, raised)
         End Using
     End Sub
 

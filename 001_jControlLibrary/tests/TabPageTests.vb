@@ -26,7 +26,6 @@ Public Class TabPageTests
 
     <Fact>
     Public Sub FindCtrlMatchesNameAndATrimmedTagButNotABlankTag()
-        Dim unused = page.Ctrls
         Assert.Same(quantity, page.FindCtrl("NUDQUANTITY", CtrlSearchBy.Name))
         Assert.Same(quantity, page.FindCtrl("QTY", CtrlSearchBy.Tag))
         Assert.Null(page.FindCtrl("", CtrlSearchBy.Tag))
@@ -35,7 +34,6 @@ Public Class TabPageTests
 
     <Fact>
     Public Sub AMissingColumnOrAPropertyNameInAnotherCaseIsNotSet()
-        Dim unused = page.Ctrls
         Assert.False(page.TrySetCtrlValue("Missing", "Value", 3))
         Assert.False(page.TrySetCtrlValue("Quantity", "value", 3))
         Assert.True(page.TrySetCtrlValue("Quantity", "Value", 3))
