@@ -28,8 +28,9 @@ Public Class DayZeroCalculations
     End Function
 
     Private Function CalculateDailyChangeInTemperature(DaysToGraph As Integer) As Decimal
-        ' A DaysToGraph of zero throws DivideByZeroException. Example: 293.15 K to 303.15 K over
-        ' 20 days gives 0.5 K per day.
+        ' With no days to graph there is no daily change. Example: 293.15 K to 303.15 K over 20
+        ' days gives 0.5 K per day.
+        If DaysToGraph = 0 Then Return 0
         Return (FinalTemperatureInKelvin - InitialTemperatureInKelvin) / DaysToGraph
     End Function
 

@@ -379,10 +379,9 @@ Partial Public Class Form1
         Return False
     End Function
     Public Sub RemoveAutoInputHandler(ctrl As TextBox)
-        ' RemoveHandler drops one subscription of each handler. Auto-input boxes therefore also
-        ' lose the validation handler attached in AddHandlers.
+        ' Only the auto-input handler is dropped. The validation handler attached in AddHandlers
+        ' stays, so manual and loaded values are still validated.
         RemoveHandler ctrl.TextChanged, AddressOf AutoInput_TextChanged
-        RemoveHandler ctrl.TextChanged, AddressOf textbox_TextChanged
     End Sub
     Private Sub AddAutoInputHandler(ctrl As jDecompTextbox)
         AddHandler ctrl.TextChanged, AddressOf AutoInput_TextChanged
@@ -402,9 +401,6 @@ Partial Public Class Form1
         For Each bt As BleachTypes In [Enum].GetValues(GetType(BleachTypes))
             AddAutoInputHandlers(bt)
         Next
-        ' Re-attaches validation to the HSLS NaClO4 box, which the preceding removal may have
-        ' stripped.
-        AddHandler pnlHSLS.FindCtrl(ChemicalElement.NaOCl).TextChanged, AddressOf textbox_TextChanged
     End Sub
     Public Sub RemoveAutoInputHandlers(bt As BleachTypes)
         For Each ctrl In GetPanel(bt).BleachControls.OfType(Of jDecompTextbox)

@@ -188,7 +188,7 @@ Partial Public Class Form1
                     If keyValue.Value.UserInput.IsChecked = True Then
                         Dim bleachDictionary As Dictionary(Of Integer, DecompOutput) = keyValue.Value.Output
                         keyValue.Value.Output = UnitConverter.ConvertToSelectedUnits(keyValue.Value.CalculationsByDay, keyValue.Value.UserInput.SpecificGravity)
-                        Dim dt As DataTable = CreateDataTable(seriesIndex, bt, bleachDictionary)
+                        Dim dt As DataTable = CreateDataTable(seriesIndex, bt, keyValue.Value.Output)
                         dataset.Tables.Add(dt)
                         cmbtables.Items.Add(Aliases.GetDataTableAlias(seriesIndex, bt))
                     End If
@@ -251,6 +251,7 @@ Partial Public Class Form1
             Using MyWebClient = New System.Net.WebClient
 
                 objStream = MyWebClient.OpenRead("http://www.google.com")
+                objStream.Close()
                 Return True
             End Using
         Catch ex As Exception

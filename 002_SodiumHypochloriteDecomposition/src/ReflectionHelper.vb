@@ -78,11 +78,11 @@ Imports System.Reflection
         Dim output As String
 
 
-        If IsArray(objProp.PropertyType) Then
+        If objProp.PropertyType.IsArray Then
             objArr = objProp.GetValue(obj)
             output = ""
             For Each i In objArr
-                output = i & "; "
+                output &= i & "; "
             Next
 
 
@@ -135,7 +135,7 @@ Imports System.Reflection
                 ' not hold the caller's array instance.
                 Dim o As Object = Array.CreateInstance(objValue.GetType.GetElementType, CType(objValue, Array).Length)
                 CType(objValue, Array).CopyTo(o, 0)
-                objProp.SetValue(obj, o)
+                objValue = o
 
             Case objProp.PropertyType Is GetType(Boolean)
                 ' Text starting with "T" in either case becomes True; anything else, including an
@@ -181,7 +181,8 @@ Imports System.Reflection
             If aProp.PropertyType Is GetType(String) OrElse (aProp.PropertyType.IsClass = False AndAlso aProp.PropertyType.IsArray = False) Then
                 SetValue(copy, aProp.Name, aProp.GetValue(obj))
             Else
-                SetValue(copy, aProp.Name, DeepCopy(aProp))
+                ' Arrays are copied by SetValue; other classes are deep-copied first.
+                SetValue(copy, aProp.Name, If(aProp.PropertyType.IsArray, aProp.GetValue(obj), DeepCopy(aProp.GetValue(obj))))
             End If
         Next
 

@@ -101,12 +101,14 @@ Public Class SeriesNavBar
     ''' </summary>
     Private Sub DeleteCurrentPageFromMasterDictionary()
         ' Keys are copied first because the dictionary cannot be changed while its Keys are being
-        ' enumerated.
+        ' enumerated. They are sorted, since the dictionary's own order is not the key order once
+        ' pages have been removed and added, and each key must move before the one above it.
         Dim oldKeys As New List(Of Integer)
 
         For Each key As Integer In Form1.MasterDictionary.Keys
             oldKeys.Add(key)
         Next
+        oldKeys.Sort()
 
         Form1.MasterDictionary.Remove(_curPage)
 

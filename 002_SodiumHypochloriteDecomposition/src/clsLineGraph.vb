@@ -248,6 +248,8 @@ Public Class clsLineGraph
             .AxisX.LabelStyle.ForeColor = Color.Gray
             .AxisY.LabelStyle.ForeColor = Color.Gray
 
+            ' With no series the maxima are the negative sentinel, so the scale is left as it was.
+            If Me.Series.Count = 0 Then Exit Sub
             .AxisX.Minimum = 0
             ' Example: MaxX 30 gives an X axis from 0 to 31, labelled every 10 days.
             .AxisX.Maximum = MaxX + 1

@@ -94,6 +94,9 @@ Public Class JobTests
         Assert.False(Box(BleachTypes.Traditional, "NiConcentration").Enabled)
         manual.Checked = True
         Assert.True(Box(BleachTypes.Traditional, "NiConcentration").Enabled)
+        Box(BleachTypes.Traditional, "NiConcentration").Text = "abc"
+        Assert.Equal("Value must be numeric.", form.ErrorProvider1.GetError(Box(BleachTypes.Traditional, "NiConcentration")))
+        Box(BleachTypes.Traditional, "NiConcentration").Text = "10"
         Dim nacl As String = Box(BleachTypes.Traditional, "NaClConcentration").Text
         Box(BleachTypes.Traditional, "NaOClConcentration").Text = "150"
         Assert.Equal(nacl, Box(BleachTypes.Traditional, "NaClConcentration").Text)
@@ -155,6 +158,22 @@ Public Class JobTests
         Assert.Equal("1", form.lblNumberOfPages.Text)
         Assert.Null(Table(2, BleachTypes.Traditional))
         Assert.Equal("Series Successfully Deleted.", form.lblStatus.Text)
+        ' Pages 2 to 4, then deleting page 2 twice with a page added between: the later pages move
+        ' down one each time.
+        For Each celsius As String In {"21", "22", "23", "delete", "24", "delete"}
+            If celsius = "delete" Then
+                Do While form.lblCurrentPage.Text <> "2"
+                    form.btnBack.PerformClick()
+                Loop
+                form.btnDelete.PerformClick()
+            Else
+                form.btnNew.PerformClick()
+                Box(BleachTypes.Traditional, "InitialTemperature").Text = celsius
+                form.btnSave.PerformClick()
+            End If
+        Next
+        Assert.Equal("3", form.lblNumberOfPages.Text)
+        Assert.Equal({32.2, 23.0, 24.0}, {1, 2, 3}.Select(Function(page) CDbl(Table(page, BleachTypes.Traditional).Rows(0)(1))))
     End Sub
 
     <Fact>
@@ -165,6 +184,10 @@ Public Class JobTests
         Assert.Same(Table(1, BleachTypes.Traditional), shown)
         Assert.Equal(32.2, CDbl(shown.Rows(0)(1)))
         Assert.True(CDbl(shown.Rows(60)(2)) < CDbl(shown.Rows(0)(2)))
+        ' The tables come from the day-by-day calculations, not from an output converted earlier.
+        Form1.MasterDictionary(1)(BleachTypes.Traditional).Output = Nothing
+        form.PopulateDataSet()
+        Assert.Equal(32.2, CDbl(Table(1, BleachTypes.Traditional).Rows(0)(1)))
     End Sub
 
     <Fact>

@@ -43,8 +43,8 @@ Public Class RuleTests
         Assert.Equal(traditional + 0.029D - 0.0045D, SpecificGravityCalculator.AdjustTraditionalSG(traditional, 10D, 5D, 30D))
     End Sub
 
-    Private Shared Function Study(Optional nickelPpb As Decimal = 0, Optional celsius As Decimal = 25) As Dictionary(Of Integer, Decomposition)
-        Dim input As New UserInput With {.DaysToGraph = 30, .NaOClUnit = NaOClUnit.NaOClGPL, .ChemicalUnit = ChemicalUnit.GPL,
+    Private Shared Function Study(Optional nickelPpb As Decimal = 0, Optional celsius As Decimal = 25, Optional days As Integer = 30) As Dictionary(Of Integer, Decomposition)
+        Dim input As New UserInput With {.DaysToGraph = days, .NaOClUnit = NaOClUnit.NaOClGPL, .ChemicalUnit = ChemicalUnit.GPL,
             .NaClO4Unit = ChemicalUnit.mgPL, .MetalUnit = ChemicalUnit.ppb, .TemperatureUnit = TemperatureUnit.Celsius,
             .NaOClConcentration = 150, .NaClConcentration = 120, .NaClO3Concentration = 1, .NaOHConcentration = 8,
             .SpecificGravity = 1.2D, .InitialTemperature = celsius, .FinalTemperature = celsius, .NiConcentration = nickelPpb}
@@ -64,6 +64,7 @@ Public Class RuleTests
             Assert.True(days(day).NaClO4Molarity > days(day - 1).NaClO4Molarity)
             Assert.True(days(day).O2Molarity > days(day - 1).O2Molarity)
         Next
+        Assert.Equal({0}, Study(days:=0).Keys)
     End Sub
 
     <Fact>
@@ -72,6 +73,26 @@ Public Class RuleTests
         Assert.True(Study(nickelPpb:=200)(30).NaOClMolarity < plain)
         Assert.Equal(plain, Study(nickelPpb:=50)(30).NaOClMolarity)
         Assert.True(Study(celsius:=35)(30).NaOClMolarity < plain)
+    End Sub
+
+    Public Class Sample
+        Public Property Numbers As Decimal()
+        Public Property Input As UserInput
+    End Class
+
+    <Fact>
+    Public Sub ReflectionReadsSetsAndCopiesArraysAndNestedObjects()
+        Dim original As New Sample With {.Numbers = {1D, 2D}, .Input = New UserInput With {.DaysToGraph = 30}}
+        Assert.Equal("1; 2", ReflectionHelper.GetValue(original, "Numbers"))
+        Dim numbers As Decimal() = {3D, 4D}
+        ReflectionHelper.SetValue(original, "Numbers", numbers)
+        Assert.NotSame(numbers, original.Numbers)
+        Assert.Equal(numbers, original.Numbers)
+        Dim copy As Sample = ReflectionHelper.DeepCopy(original)
+        Assert.NotSame(original.Numbers, copy.Numbers)
+        Assert.Equal(numbers, copy.Numbers)
+        Assert.NotSame(original.Input, copy.Input)
+        Assert.Equal(30, copy.Input.DaysToGraph)
     End Sub
 
     <Fact>
