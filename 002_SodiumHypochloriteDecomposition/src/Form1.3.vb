@@ -186,7 +186,6 @@ Partial Public Class Form1
                 ' ConcHSLS entries and unchecked series get no table or combo item.
                 If Not bt = BleachTypes.ConcHSLS Then
                     If keyValue.Value.UserInput.IsChecked = True Then
-                        Dim bleachDictionary As Dictionary(Of Integer, DecompOutput) = keyValue.Value.Output
                         keyValue.Value.Output = UnitConverter.ConvertToSelectedUnits(keyValue.Value.CalculationsByDay, keyValue.Value.UserInput.SpecificGravity)
                         Dim dt As DataTable = CreateDataTable(seriesIndex, bt, keyValue.Value.Output)
                         dataset.Tables.Add(dt)

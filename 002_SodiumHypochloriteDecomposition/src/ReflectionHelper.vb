@@ -176,13 +176,12 @@ Imports System.Reflection
         Dim copy As Object = Activator.CreateInstance(obj.GetType)
 
         For Each aProp As PropertyInfo In GetProperties(obj)
-            ' Strings and value types are copied through SetValue, so they go through the same
-            ' conversions as SetValue input.
-            If aProp.PropertyType Is GetType(String) OrElse (aProp.PropertyType.IsClass = False AndAlso aProp.PropertyType.IsArray = False) Then
+            ' Strings, arrays and value types are copied through SetValue, so they go through the
+            ' same conversions as SetValue input, and arrays are copied there.
+            If aProp.PropertyType Is GetType(String) OrElse aProp.PropertyType.IsArray OrElse aProp.PropertyType.IsClass = False Then
                 SetValue(copy, aProp.Name, aProp.GetValue(obj))
             Else
-                ' Arrays are copied by SetValue; other classes are deep-copied first.
-                SetValue(copy, aProp.Name, If(aProp.PropertyType.IsArray, aProp.GetValue(obj), DeepCopy(aProp.GetValue(obj))))
+                SetValue(copy, aProp.Name, DeepCopy(aProp.GetValue(obj)))
             End If
         Next
 
