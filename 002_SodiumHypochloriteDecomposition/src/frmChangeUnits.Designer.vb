@@ -30,7 +30,7 @@ Partial Class frmChangeUnits
 		Me.RadioButton5 = New System.Windows.Forms.RadioButton()
 		Me.RadioButton3 = New System.Windows.Forms.RadioButton()
 		Me.RadioButton4 = New System.Windows.Forms.RadioButton()
-		Me.bleachTypenClose = New System.Windows.Forms.Button()
+		Me.btnClose = New System.Windows.Forms.Button()
 		Me.Label1 = New System.Windows.Forms.Label()
 		Me.Label2 = New System.Windows.Forms.Label()
 		Me.pnlOtherElementsUnit = New System.Windows.Forms.Panel()
@@ -169,15 +169,15 @@ Partial Class frmChangeUnits
 		Me.RadioButton4.Text = "NaOCl % wt."
 		Me.RadioButton4.UseVisualStyleBackColor = True
 		'
-		'bleachTypenClose
+		'btnClose
 		'
-		Me.bleachTypenClose.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.bleachTypenClose.Location = New System.Drawing.Point(507, 12)
-		Me.bleachTypenClose.Name = "bleachTypenClose"
-		Me.bleachTypenClose.Size = New System.Drawing.Size(75, 23)
-		Me.bleachTypenClose.TabIndex = 3
-		Me.bleachTypenClose.Text = "Close"
-		Me.bleachTypenClose.UseVisualStyleBackColor = True
+		Me.btnClose.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.btnClose.Location = New System.Drawing.Point(507, 12)
+		Me.btnClose.Name = "btnClose"
+		Me.btnClose.Size = New System.Drawing.Size(75, 23)
+		Me.btnClose.TabIndex = 3
+		Me.btnClose.Text = "Close"
+		Me.btnClose.UseVisualStyleBackColor = True
 		'
 		'Label1
 		'
@@ -372,7 +372,7 @@ Partial Class frmChangeUnits
 		Me.Controls.Add(Me.pnlMetals)
 		Me.Controls.Add(Me.pnlNaClO4)
 		Me.Controls.Add(Me.pnlOtherElementsUnit)
-		Me.Controls.Add(Me.bleachTypenClose)
+		Me.Controls.Add(Me.btnClose)
 		Me.Controls.Add(Me.pnlNaOClUnits)
 		Me.Controls.Add(Me.pnlTemperature)
 		Me.Font = New System.Drawing.Font("Segoe UI", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -404,7 +404,7 @@ Partial Class frmChangeUnits
 	Friend WithEvents RadioButton5 As System.Windows.Forms.RadioButton
 	Friend WithEvents RadioButton3 As System.Windows.Forms.RadioButton
 	Friend WithEvents RadioButton4 As System.Windows.Forms.RadioButton
-	Friend WithEvents bleachTypenClose As System.Windows.Forms.Button
+	Friend WithEvents btnClose As System.Windows.Forms.Button
 	Friend WithEvents Label1 As System.Windows.Forms.Label
 	Friend WithEvents Label2 As System.Windows.Forms.Label
 	Friend WithEvents pnlOtherElementsUnit As System.Windows.Forms.Panel

@@ -184,9 +184,9 @@ Public Class frmChangeUnits
 
 		For Each key In Form1.MasterDictionary.Keys
 
-			For Each biw In Form1.MasterDictionary(key)
+			For Each kvp In Form1.MasterDictionary(key)
 
-				biw.Value.UserInput.ConvertToSelectedUnits()
+				kvp.Value.UserInput.ConvertToSelectedUnits()
 
 			Next
 
@@ -219,7 +219,7 @@ Public Class frmChangeUnits
 
 	End Sub
 
-	Private Sub bleachTypenClose_Click(sender As Object, e As EventArgs) Handles bleachTypenClose.Click
+	Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click
 		Me.Close()
 
 	End Sub

@@ -210,7 +210,7 @@ Public Class JobTests
                                      If unitTags.Contains(CStr(radio.Tag)) Then radio.Checked = True
                                  Next
                              Next
-                             dialog.bleachTypenClose.PerformClick()
+                             dialog.btnClose.PerformClick()
                          End Sub)
         form.btnChangeUnits.PerformClick()
     End Sub
