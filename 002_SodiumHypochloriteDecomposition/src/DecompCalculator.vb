@@ -7,7 +7,7 @@ Imports BleachDecompControlLibrary
 Public Class DecompCalculator
     Structure DecompConstants
         Public Const SOME_CONSTANT As Decimal = 0.14103D
-        Public Const NUMBER_OF_MOLES_PER_LITER_OF_GAS As Decimal = 22.4D
+        Public Const LITERS_PER_MOLE_OF_GAS As Decimal = 22.4D
         Public Const IDEAL_GAS_CONSTANT_R As Decimal = 8.3145D
         Public Const BOLTZMANN_CONST As Decimal = 0.0000000000000000000000138065D
         Public Const PLANKS_CONST As Decimal = 0D
@@ -46,8 +46,7 @@ Public Class DecompCalculator
                                                                      initialDecomp.NaClMolarity,
                                                                      dayZero.pH)
 
-        Dim decimalDaysToEvaluate As Integer = UserInput.DaysToGraph
-        For i = 1 To decimalDaysToEvaluate
+        For i = 1 To UserInput.DaysToGraph
             Dim dailyDecomp As New Decomposition(Chemistry.MolarMass)
 
             With dailyDecomp
@@ -167,7 +166,7 @@ Public Class DecompCalculator
 
     Private Shared Function CalculateOxygenGainPerOClLoss(ByVal FAC As Decimal, ByVal k2 As Decimal, ByVal kOx As Decimal) As Decimal
         ' The decomposition amount is multiplied by 22.4 to turn moles of gas into litres.
-        Return ((kOx * FAC * FAC) / (1 + (k2 * FAC))) * DecompConstants.NUMBER_OF_MOLES_PER_LITER_OF_GAS
+        Return ((kOx * FAC * FAC) / (1 + (k2 * FAC))) * DecompConstants.LITERS_PER_MOLE_OF_GAS
     End Function
 
     <MethodImpl(MethodImplOptions.NoInlining Or MethodImplOptions.NoOptimization)>
@@ -184,7 +183,7 @@ Public Class DecompCalculator
                                                ByVal decIonicConcentration As Decimal) As Decimal
         ' log10 k = 0.0788·I + log10 k∞, then multiplied by 86400 to go from per second to per
         ' day.
-        Return (10D ^ ((0.0788 * decIonicConcentration) _
+        Return (10D ^ ((DecompConstants.OBSERVED_SLOPE_OF_ClO4_FORMATION_CONSTANT * decIonicConcentration) _
                         + Math.Log10(CalculatekInfinity(decTemperature,
                                                         DecompConstants.ENTHALPY_FOR_NaClO4,
                                                         DecompConstants.ENTROPY_FOR_NaClO4)))) _
@@ -213,7 +212,7 @@ Public Class DecompCalculator
                                                              ByVal decIonicConcentration As Decimal) As Decimal
         ' log10 k2 = 0.146·I + log10 k∞, then converted to per day. For example, k∞ 1e-8 and I 3
         ' give about 2.37e-3 per M per day.
-        Return CDec(10D ^ ((0.146D * decIonicConcentration) + Math.Log10(deckInfinity))) * DecompConstants.SECONDS_IN_A_DAY
+        Return CDec(10D ^ ((decSlope * decIonicConcentration) + Math.Log10(deckInfinity))) * DecompConstants.SECONDS_IN_A_DAY
     End Function
 
     Private Shared Function CalculateNaClO4Gained(ByVal ionicStrength As Decimal,

@@ -16,7 +16,7 @@ Public Class DecompOutput
             Me.NaClO4 = CDbl(UnitConverter.ConvertChemicalUnit(.NaClO4mgPL, specificGravity, ChemicalUnit.mgPL, SelectedUnits.NaClO4))
             ' O2Molarity is moles per liter of solution, so this gives liters of gas per liter,
             ' e.g. 0.01 gives 0.224.
-            Me.O2Liters = CDbl(.O2Molarity) * 22.4 'in one mole of any gas, there is 22.4L at standard temperature and pressure.
+            Me.O2Liters = CDbl(.O2Molarity) * DecompCalculator.DecompConstants.LITERS_PER_MOLE_OF_GAS 'in one mole of any gas, there is 22.4L at standard temperature and pressure.
             ' Rounding happens after conversion, so the precision applies in the selected units.
             ' AwayFromZero makes 2.345 become 2.35 rather than the banker's 2.34.
             Me._Temperature = Math.Round(Me.Temperature, 1, MidpointRounding.AwayFromZero)
