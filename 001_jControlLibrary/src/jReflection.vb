@@ -14,7 +14,6 @@ Public Class jReflection
     ''' Takes a Type itself, not an instance, and returns that type's public methods.
     ''' </summary>
     Public Shared Function GetClassMethods(obj As Type) As System.Reflection.MethodInfo()
-        Dim objType As Type = obj.GetType().DeclaringType
         Return obj.GetMethods()
     End Function
 
@@ -67,7 +66,6 @@ Public Class jReflection
     ''' 0.0005 (every negative lands here) or above 10000, and the rest.
     ''' </summary>
     Public Shared Function GetPropertyValues(obj As Object) As String()
-        Dim numberOfProps As Integer = GetNumberOfProperties(obj)
         Dim lstValues As New List(Of String)
         For Each objInfo As System.Reflection.PropertyInfo In GetProperties(obj)
             Dim decInfoValue As Decimal = CDec(objInfo.GetValue(obj))

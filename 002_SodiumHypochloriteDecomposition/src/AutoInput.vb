@@ -123,21 +123,21 @@ Public Class AutoInput
                 If localTextBox.Chemical <> ChemicalElement.NaOCl Then
                     ' Concentrate values go to g/L using the concentrate's gravity, and the
                     ' results come back using the diluted gravity.
-                    Dim decNASConverted As Decimal = UnitConverter.ConvertChemicalUnit(
-                        CDec(ReflectionHelper.GetValue(ui, (CType(localTextBox, jDecompTextbox)).PropertyName)),
+                    Dim decConcGPL As Decimal = UnitConverter.ConvertChemicalUnit(
+                        CDec(ReflectionHelper.GetValue(ui, localTextBox.PropertyName)),
                         ui.SpecificGravity,
                         ui.ChemicalUnit,
                         ChemicalUnit.GPL)
-                    Dim decResultGPL As Decimal = Chemistry.CalculateDilutedGPL(decNASConverted,
+                    Dim decResultGPL As Decimal = Chemistry.CalculateDilutedGPL(decConcGPL,
                                                                                 decConcNaOClGPL,
                                                                                 decDilNaOClGPL)
 
-                    DirectCast(localTextBox, jDecompTextbox).Value = UnitConverter.ConvertChemicalUnit(decResultGPL, decDilNaOClSG, ChemicalUnit.GPL, SelectedUnits.OtherElementsUnit)
+                    localTextBox.Value = UnitConverter.ConvertChemicalUnit(decResultGPL, decDilNaOClSG, ChemicalUnit.GPL, SelectedUnits.OtherElementsUnit)
                 Else
                     ' A diluted strength above the concentrate is replaced by the concentrate's
                     ' NaOCl value.
                     If decDilNaOClGPL > decConcNaOClGPL Then
-                        DirectCast(localTextBox, jDecompTextbox).Value = ui.NaOClConcentration
+                        localTextBox.Value = ui.NaOClConcentration
                     End If
                 End If
 

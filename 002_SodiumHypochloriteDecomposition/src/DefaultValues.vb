@@ -70,14 +70,12 @@ Public Class DefaultValues
             .Add(ChemicalElement.Manganese, 500)
             .Add(ChemicalElement.Iron, 500)
             .Add(ChemicalElement.Copper, 10)
-            Metals(BleachTypes.ConcHSLS)(BleachQuality.Filtered) = Metals(BleachTypes.ConcHSLS)(BleachQuality.Filtered)
         End With
         With Metals(BleachTypes.ConcHSLS)(BleachQuality.NonFiltered)
             .Add(ChemicalElement.Nickel, 400)
             .Add(ChemicalElement.Manganese, 500)
             .Add(ChemicalElement.Iron, 1000)
             .Add(ChemicalElement.Copper, 50)
-            Metals(BleachTypes.ConcHSLS)(BleachQuality.NonFiltered) = Metals(BleachTypes.ConcHSLS)(BleachQuality.NonFiltered)
         End With
 
         With Metals(BleachTypes.DilutedHSLS)(BleachQuality.Filtered)
@@ -149,15 +147,15 @@ Public Class DefaultValues
         Next
 
 
-        ' This runs after the loop because it needs both the NaCl and the NaOH entries. The NaCl
-        ' entry's other concentrations are overwritten with values derived from the NaOH entry's
-        ' concentrations, using its NaOCl concentration and the NaCl entry's NaOCl concentration.
-        Dim dilutionFactor As Decimal = ValuesByBleachType(BleachTypes.DilutedHSLS).NaOClConcentration
+        ' This runs after the loop because it needs both the concentrate and the diluted entries.
+        ' The diluted entry's other concentrations are overwritten with the concentrate's, scaled
+        ' by the ratio of the two NaOCl concentrations.
+        Dim dilutedNaOClConcentration As Decimal = ValuesByBleachType(BleachTypes.DilutedHSLS).NaOClConcentration
         With ValuesByBleachType(BleachTypes.ConcHSLS)
-            ValuesByBleachType(BleachTypes.DilutedHSLS).NaClConcentration = Chemistry.CalculateDilutedGPL(.NaClConcentration, .NaOClConcentration, dilutionFactor)
-            ValuesByBleachType(BleachTypes.DilutedHSLS).NaOHConcentration = Chemistry.CalculateDilutedGPL(.NaOHConcentration, .NaOClConcentration, dilutionFactor)
-            ValuesByBleachType(BleachTypes.DilutedHSLS).NaClO3Concentration = Chemistry.CalculateDilutedGPL(.NaClO3Concentration, .NaOClConcentration, dilutionFactor)
-            ValuesByBleachType(BleachTypes.DilutedHSLS).NaClO4Concentration = Chemistry.CalculateDilutedGPL(.NaClO4Concentration, .NaOClConcentration, dilutionFactor)
+            ValuesByBleachType(BleachTypes.DilutedHSLS).NaClConcentration = Chemistry.CalculateDilutedGPL(.NaClConcentration, .NaOClConcentration, dilutedNaOClConcentration)
+            ValuesByBleachType(BleachTypes.DilutedHSLS).NaOHConcentration = Chemistry.CalculateDilutedGPL(.NaOHConcentration, .NaOClConcentration, dilutedNaOClConcentration)
+            ValuesByBleachType(BleachTypes.DilutedHSLS).NaClO3Concentration = Chemistry.CalculateDilutedGPL(.NaClO3Concentration, .NaOClConcentration, dilutedNaOClConcentration)
+            ValuesByBleachType(BleachTypes.DilutedHSLS).NaClO4Concentration = Chemistry.CalculateDilutedGPL(.NaClO4Concentration, .NaOClConcentration, dilutedNaOClConcentration)
         End With
 
 
@@ -167,9 +165,6 @@ Public Class DefaultValues
         ValuesByBleachType = New Dictionary(Of BleachTypes, UserInput)
         Metals = New Dictionary(Of BleachTypes, Dictionary(Of BleachQuality, Dictionary(Of ChemicalElement, Decimal)))
         UnitsByElement = New Dictionary(Of ChemicalElement, ChemicalUnit)
-        ValuesByBleachType = New Dictionary(Of BleachTypes, UserInput)
-
-        Metals = New Dictionary(Of BleachTypes, Dictionary(Of BleachQuality, Dictionary(Of ChemicalElement, Decimal)))
 
         ' Metals must be filled first, because building the default inputs reads it. That step
         ' also reads and writes controls on Form1's panels.

@@ -367,10 +367,9 @@ Partial Public Class Form1
         Return False
     End Function
     Private Overloads Function IsAutoInputCtrl(bt As BleachTypes, ctrl As jDecompTextbox) As Boolean
-        Const all As Boolean = True
         ' Select Case True takes the first matching Case. A chemical textbox never reaches the
         ' temperature test, even if it is also a temperature box.
-        Select Case all
+        Select Case True
             Case (TypeOf ctrl Is jChemicalTextbox)
                 Return IsAutoInputCtrl(bt, DirectCast(ctrl, jChemicalTextbox))
             Case ctrl.IsTemperature

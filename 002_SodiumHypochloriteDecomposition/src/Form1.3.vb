@@ -58,8 +58,6 @@ Partial Public Class Form1
                         Next
                     End If
                 End If
-                ' This only clears the local reference. The dictionary entry is untouched.
-                bs = Nothing
             Next
         Next
 
@@ -69,7 +67,6 @@ Partial Public Class Form1
         ' Check selected chart element and set tooltip text for it.
         If Not e.HitTestResult.PointIndex < 0 Then
             If e.HitTestResult.ChartElementType = DataVisualization.Charting.ChartElementType.DataPoint Then
-                Dim pos As New Point(e.X, e.Y)
                 Dim seriesIndex As Integer = Me.Chart1.Series.IndexOf(e.HitTestResult.Series)
                 Dim pointIndex As Integer = e.HitTestResult.PointIndex
                 Dim day As Integer = CInt(Chart1.Series(seriesIndex).Points(pointIndex).XValue)
@@ -79,7 +76,7 @@ Partial Public Class Form1
                 ' The series Tag must be "masterIndex;BleachTypeName". Any other format makes the
                 ' index conversion or the Enum.Parse below throw.
                 Dim masterIndex As Integer = seriesTag(0)
-                Dim bt As BleachTypes = CInt([Enum].Parse(GetType(BleachTypes), seriesTag(1)))
+                Dim bt As BleachTypes = [Enum].Parse(GetType(BleachTypes), seriesTag(1))
                 ' The point's X value, rounded by CInt, must be a day key in that series' Output,
                 ' or the lookup throws.
                 Dim temp = MasterDictionary(masterIndex)(bt).Output(day).Temperature
@@ -144,8 +141,6 @@ Partial Public Class Form1
     ''' Builds one row per day key. Column order must match the row(0) to row(6) assignments below.
     ''' </summary>
     Public Function CreateDataTable(seriesIndex As Integer, bt As BleachTypes, decompOutput As Dictionary(Of Integer, DecompOutput)) As DataTable
-        Dim Aliases As clsAliases = frmChangeUnits.Aliases
-
         Dim dt As New DataTable
         dt.TableName = Aliases.GetDataTableName(seriesIndex, bt)
         dt.Columns.Add("Day", GetType(Integer))
@@ -304,7 +299,7 @@ Partial Public Class Form1
         ' Only left clicks open the handbook.
         If e.Button = Windows.Forms.MouseButtons.Left Then
             Try
-                OpenResource(My.Resources.Sodium_Hypochlorite_Handbook.ToArray().ToArray(), "Sodium_Hypochlorite_Handbook.pdf")
+                OpenResource(My.Resources.Sodium_Hypochlorite_Handbook.ToArray(), "Sodium_Hypochlorite_Handbook.pdf")
             Catch ex As Exception
 
                 ' If the bundled copy cannot be opened, the web copy is tried. The message appears
@@ -392,7 +387,7 @@ Partial Public Class Form1
 
     End Sub
     Private Sub AddLabelToList(ctrl As Windows.Forms.Label)
-        Labels.Add(CType(ctrl, Windows.Forms.Label))
+        Labels.Add(ctrl)
         Dim temp As ChemicalElement
         If [Enum].TryParse(Of ChemicalElement)(Trim(ctrl.Tag), temp) = True Then
             ' Only labels tagged with a chemical get a hover tooltip. Calling this twice for one

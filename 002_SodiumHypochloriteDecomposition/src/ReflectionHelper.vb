@@ -48,7 +48,6 @@ Imports System.Reflection
 
     Public Shared Function GetPropertyValues(ByVal obj As Object) As String()
 
-        Dim intPropertyLength As Integer = GetNumberOfProperties(obj)
         Dim lstPropertyValues As New List(Of String)
 
         For Each aProp As PropertyInfo In GetProperties(obj)
