@@ -52,7 +52,7 @@ Public Class InputValidation
         ' Metal is tested before the NaClO4 check, so a metal box always takes the metals unit.
         If ctrl.IsMetalElement Then
             Return SelectedUnits.Metals
-        ElseIf ctrl.Chemical() = ChemicalElement.NaClo4 Then
+        ElseIf ctrl.Chemical() = ChemicalElement.NaClO4 Then
             Return SelectedUnits.NaClO4
         Else
             Return SelectedUnits.OtherElementsUnit
@@ -62,7 +62,7 @@ Public Class InputValidation
     Private Function GetDefaultChemicalUnit(ByVal ctrl As jChemicalTextbox) As ChemicalUnit
         If ctrl.IsMetalElement Then
             Return DefaultUnits.Metals
-        ElseIf ctrl.Chemical() = ChemicalElement.NaClo4 Then
+        ElseIf ctrl.Chemical() = ChemicalElement.NaClO4 Then
             Return DefaultUnits.NaClO4
         Else
             Return DefaultUnits.OtherChemicalsUnit
@@ -83,10 +83,10 @@ Public Class InputValidation
 
     Private Function GetDefaultUnit(ByVal chemical As ChemicalElement) As ChemicalUnit
         Select Case chemical
-            Case chemical.NaClo4
+            Case ChemicalElement.NaClO4
                 Return DefaultUnits.NaClO4
 
-            Case chemical.Fe, chemical.Ni, chemical.Mn, chemical.Cu
+            Case ChemicalElement.Fe, ChemicalElement.Ni, ChemicalElement.Mn, ChemicalElement.Cu
                 Return DefaultUnits.Metals
 
             Case Else
@@ -96,10 +96,10 @@ Public Class InputValidation
 
     Private Function GetSelectedUnit(ByVal chemical As ChemicalElement) As ChemicalUnit
         Select Case chemical
-            Case chemical.NaClo4
+            Case ChemicalElement.NaClO4
                 Return SelectedUnits.NaClO4
 
-            Case chemical.Fe, chemical.Ni, chemical.Mn, chemical.Cu
+            Case ChemicalElement.Fe, ChemicalElement.Ni, ChemicalElement.Mn, ChemicalElement.Cu
                 Return SelectedUnits.Metals
 
             Case Else
@@ -244,8 +244,8 @@ Public Class InputValidation
         For Each bleach As BleachTypes In System.Enum.GetValues(GetType(BleachTypes))
             ChemicalMinMaxGPL.Add(bleach, New Dictionary(Of ChemicalElement, Decimal()))
 
-            Dim chemicals() As ChemicalElement = {ChemicalElement.NaOCl, ChemicalElement.NaCl, ChemicalElement.NaCLO3, _
-                ChemicalElement.NaOH, ChemicalElement.NaClo4, ChemicalElement.Mn, ChemicalElement.Ni, _
+            Dim chemicals() As ChemicalElement = {ChemicalElement.NaOCl, ChemicalElement.NaCl, ChemicalElement.NaClO3, _
+                ChemicalElement.NaOH, ChemicalElement.NaClO4, ChemicalElement.Mn, ChemicalElement.Ni, _
                 ChemicalElement.Fe, ChemicalElement.Cu}
 
             For Each chemical As ChemicalElement In chemicals
@@ -265,9 +265,9 @@ Public Class InputValidation
         ChemicalMinMaxGPL(BleachTypes.DilutedHSLS)(ChemicalElement.NaCl) = {1, 500}
         ChemicalMinMaxGPL(BleachTypes.Traditional)(ChemicalElement.NaCl) = {1, 180}
 
-        ChemicalMinMaxGPL(BleachTypes.ConcHSLS)(ChemicalElement.NaCLO3) = {1, 500}
-        ChemicalMinMaxGPL(BleachTypes.DilutedHSLS)(ChemicalElement.NaCLO3) = {1, 500}
-        ChemicalMinMaxGPL(BleachTypes.Traditional)(ChemicalElement.NaCLO3) = {0.4, 20}
+        ChemicalMinMaxGPL(BleachTypes.ConcHSLS)(ChemicalElement.NaClO3) = {1, 500}
+        ChemicalMinMaxGPL(BleachTypes.DilutedHSLS)(ChemicalElement.NaClO3) = {1, 500}
+        ChemicalMinMaxGPL(BleachTypes.Traditional)(ChemicalElement.NaClO3) = {0.4, 20}
 
         ChemicalMinMaxGPL(BleachTypes.ConcHSLS)(ChemicalElement.NaOH) = {0, 50}
         ChemicalMinMaxGPL(BleachTypes.DilutedHSLS)(ChemicalElement.NaOH) = {0, 50}
