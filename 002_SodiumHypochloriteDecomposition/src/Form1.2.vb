@@ -473,7 +473,7 @@ Partial Public Class Form1
         Dim tUnit As Integer = My.Settings.intTemperatureUnit
         ' Valid stored values are 1 to 3. Anything else, including 0, is replaced by the default
         ' and saved back.
-        If tUnit < 1 OrElse tUnit > 3 Then
+        If tUnit < TemperatureUnit.Kelvin OrElse tUnit > TemperatureUnit.Fahrenheit Then
             tUnit = DefaultUnits.Temperature
             My.Settings.intTemperatureUnit = tUnit
             My.Settings.Save()
@@ -483,7 +483,7 @@ Partial Public Class Form1
     Public Shared Function GetNaOClUnitFromSettings() As NaOClUnit
         Dim cUnit As Integer = My.Settings.intNaOClUnit
         ' Valid stored values are 1 to 5. Anything else is replaced by the default and saved.
-        If cUnit < 1 OrElse cUnit > 5 Then
+        If cUnit < NaOClUnit.NaOClGPL OrElse cUnit > NaOClUnit.NaOClWtPct Then
             cUnit = DefaultUnits.NaOCl
             My.Settings.intNaOClUnit = cUnit
             My.Settings.Save()
@@ -492,7 +492,7 @@ Partial Public Class Form1
     End Function
     Public Shared Function GetNaClO4UnitFromSettings() As ChemicalUnit
         Dim cUnit As Integer = My.Settings.intNaClO4Unit
-        If cUnit < 1 OrElse cUnit > 5 Then
+        If cUnit < ChemicalUnit.GPL OrElse cUnit > ChemicalUnit.WtPct Then
             cUnit = DefaultUnits.NaClO4
             My.Settings.intNaClO4Unit = cUnit
             My.Settings.Save()
@@ -501,7 +501,7 @@ Partial Public Class Form1
     End Function
     Public Shared Function GetMetalsUnitFromSettings() As ChemicalUnit
         Dim cUnit As Integer = My.Settings.intMetalUnit
-        If cUnit < 1 OrElse cUnit > 5 Then
+        If cUnit < ChemicalUnit.GPL OrElse cUnit > ChemicalUnit.WtPct Then
             cUnit = DefaultUnits.Metals
             My.Settings.intMetalUnit = cUnit
             My.Settings.Save()
@@ -511,7 +511,7 @@ Partial Public Class Form1
     End Function
     Public Shared Function GetOtherElementsUnitFromSettings() As ChemicalUnit
         Dim cUnit As Integer = My.Settings.intChemicalUnit
-        If cUnit < 1 OrElse cUnit > 5 Then
+        If cUnit < ChemicalUnit.GPL OrElse cUnit > ChemicalUnit.WtPct Then
             cUnit = DefaultUnits.OtherChemicalsUnit
             My.Settings.intChemicalUnit = cUnit
             My.Settings.Save()

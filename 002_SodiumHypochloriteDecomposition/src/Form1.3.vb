@@ -86,16 +86,16 @@ Partial Public Class Form1
                     vbCrLf + _
                     Chart1.Series(seriesIndex).Points(pointIndex).YValues(0).ToString + _
                     " "
-                ' These cases follow the order in which Graphs fills cmbGraphs. Any index past 3
-                ' shows the value with no unit label.
+                ' Graphs fills cmbGraphs in GraphName order, so the selected index is the graph's
+                ' GraphName. Any other index shows the value with no unit label.
                 Select Case cmbGraphs.SelectedIndex
-                    Case 0
+                    Case GraphName.NaOClvsDay
                         tooltipString += Aliases.GetNaOClLabel(SelectedUnits.NaOCl)
-                    Case 1
+                    Case GraphName.NaClO3vsDay
                         tooltipString += "NaClO3 " + Aliases.GetChemicalUnitLabel(SelectedUnits.OtherElementsUnit)
-                    Case 2
+                    Case GraphName.OxygenvsDay
                         tooltipString += "LO2/LOCl"
-                    Case 3
+                    Case GraphName.NaClO4vsDay
                         tooltipString += "NaClO4 " + Aliases.GetChemicalUnitLabel(SelectedUnits.NaClO4)
                 End Select
 

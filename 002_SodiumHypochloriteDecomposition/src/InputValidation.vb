@@ -298,8 +298,8 @@ Public Class InputValidation
         ' Empty or non-numeric text in the current culture fails here. Both bounds are inclusive.
         If Decimal.TryParse(ctrl.Text, value) Then
             Dim minMax() As Decimal = GetMinMax(bleachType, ctrl)
-            If value < minMax(0) OrElse value > minMax(1) Then
-                errProvider.SetError(ctrl, "Value must be between " & minMax(0) & " and " & minMax(1))
+            If value < minMax(MIN) OrElse value > minMax(MAX) Then
+                errProvider.SetError(ctrl, "Value must be between " & minMax(MIN) & " and " & minMax(MAX))
             End If
         Else
             errProvider.SetError(ctrl, "Value must be numeric.")
