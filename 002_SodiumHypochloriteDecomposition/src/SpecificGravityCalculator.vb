@@ -69,10 +69,10 @@ Public Class SpecificGravityCalculator
     ''' </summary>
     Private Shared Function CalculateTraditionalSG(ByVal NaOCl As Decimal, ByVal Unit As NaOClUnit) As Decimal
         Select Case Unit
-            Case Sodium_Hypochlorite_Decomposition.NaOClUnit.NaOClGPL, Sodium_Hypochlorite_Decomposition.NaOClUnit.Cl2GPL, Sodium_Hypochlorite_Decomposition.NaOClUnit.TradePct
-                NaOCl = UnitConverter.ConvertNaOClUnit(NaOCl, 1, Unit, Sodium_Hypochlorite_Decomposition.NaOClUnit.NaOClGPL)
-            Case Sodium_Hypochlorite_Decomposition.NaOClUnit.Cl2WtPct, Sodium_Hypochlorite_Decomposition.NaOClUnit.NaOClWtPct
-                NaOCl = UnitConverter.ConvertNaOClUnit(NaOCl, 1, Unit, Sodium_Hypochlorite_Decomposition.NaOClUnit.NaOClWtPct)
+            Case NaOClUnit.NaOClGPL, NaOClUnit.Cl2GPL, NaOClUnit.TradePct
+                NaOCl = UnitConverter.ConvertNaOClUnit(NaOCl, 1, Unit, NaOClUnit.NaOClGPL)
+            Case NaOClUnit.Cl2WtPct, NaOClUnit.NaOClWtPct
+                NaOCl = UnitConverter.ConvertNaOClUnit(NaOCl, 1, Unit, NaOClUnit.NaOClWtPct)
             Case Else
                 Throw New NotImplementedException("NaOCl unit not specified in select case.")
         End Select
@@ -80,9 +80,9 @@ Public Class SpecificGravityCalculator
         ' Routes on the original unit, not the converted value, and the throw above ensures one
         ' case matches.
         Select Case Unit
-            Case Sodium_Hypochlorite_Decomposition.NaOClUnit.NaOClWtPct, Sodium_Hypochlorite_Decomposition.NaOClUnit.Cl2WtPct
+            Case NaOClUnit.NaOClWtPct, NaOClUnit.Cl2WtPct
                 Return CalculateTradSGForNaOClWtPct(NaOCl)
-            Case Sodium_Hypochlorite_Decomposition.NaOClUnit.NaOClGPL, Sodium_Hypochlorite_Decomposition.NaOClUnit.Cl2GPL, Sodium_Hypochlorite_Decomposition.NaOClUnit.TradePct
+            Case NaOClUnit.NaOClGPL, NaOClUnit.Cl2GPL, NaOClUnit.TradePct
                 Return CalculateTradSGForNaOClGPL(NaOCl)
         End Select
 
@@ -176,15 +176,15 @@ Public Class SpecificGravityCalculator
     Private Shared Function CalculateHSLSSG(ByVal NaOCl As Decimal, ByVal Unit As NaOClUnit) As Decimal
         ' With no Case Else, an unlisted unit returns 0 here, unlike the traditional path.
         Select Case Unit
-            Case Sodium_Hypochlorite_Decomposition.NaOClUnit.NaOClWtPct
+            Case NaOClUnit.NaOClWtPct
                 Return CalculateSGForNaOClWtPct(NaOCl)
-            Case Sodium_Hypochlorite_Decomposition.NaOClUnit.NaOClGPL
+            Case NaOClUnit.NaOClGPL
                 Return CalculateSGForNaOClGPL(NaOCl)
-            Case Sodium_Hypochlorite_Decomposition.NaOClUnit.Cl2WtPct
+            Case NaOClUnit.Cl2WtPct
                 Return CalculateSGForCl2WtPct(NaOCl)
-            Case Sodium_Hypochlorite_Decomposition.NaOClUnit.Cl2GPL
+            Case NaOClUnit.Cl2GPL
                 Return CalculateSGForCl2GPL(NaOCl)
-            Case Sodium_Hypochlorite_Decomposition.NaOClUnit.TradePct
+            Case NaOClUnit.TradePct
                 Return CalculateSGForCl2TradePct(NaOCl)
         End Select
     End Function
