@@ -5,8 +5,4 @@ Public Class BleachStudy
     Public Property UserInput As UserInput = New UserInput()
     Public Property CalculationsByDay As Dictionary(Of Integer, Decomposition) = New Dictionary(Of Integer, Decomposition)()
     Public Property Output As Dictionary(Of Integer, DecompOutput) = New Dictionary(Of Integer, DecompOutput)()
-
-    Sub New()
-        _UserInput = New UserInput
-    End Sub
 End Class
