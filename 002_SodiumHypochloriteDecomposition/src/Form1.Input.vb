@@ -379,10 +379,13 @@ Partial Public Class Form1
     End Function
     Public Sub RemoveAutoInputHandler(ctrl As TextBox)
         ' Only the auto-input handler is dropped. The validation handler attached in AddHandlers
-        ' stays, so manual and loaded values are still validated.
+        ' stays, so manual values are still validated.
         RemoveHandler ctrl.TextChanged, AddressOf AutoInput_TextChanged
     End Sub
     Private Sub AddAutoInputHandler(ctrl As jDecompTextbox)
+        ' The validation handler is put back once, whether or not a load took it off.
+        RemoveHandler ctrl.TextChanged, AddressOf textbox_TextChanged
+        AddHandler ctrl.TextChanged, AddressOf textbox_TextChanged
         AddHandler ctrl.TextChanged, AddressOf AutoInput_TextChanged
     End Sub
     Public Sub AddAutoInputHandlers(bt As BleachTypes)
@@ -412,6 +415,12 @@ Partial Public Class Form1
         For Each bt As BleachTypes In [Enum].GetValues(GetType(BleachTypes))
             RemoveAutoInputHandlers(bt)
         Next
+        ' Loads call this. A valid concentrate box recalculates the gravities and the diluted
+        ' values, which from a half-loaded panel are wrong, so until AddAutoInputHandlers the
+        ' concentrate boxes are not validated.
+        For Each ctrl In pnlHSLS.BleachControls.OfType(Of jDecompTextbox)
+            If IsAutoInputCtrl(BleachTypes.ConcHSLS, ctrl) Then RemoveHandler ctrl.TextChanged, AddressOf textbox_TextChanged
+        Next
     End Sub
     Private Sub HSLSInput_TextChanged(sender As Object, e As EventArgs)
         AutoInput.UpdateDilutedHSLSValues()
@@ -440,6 +449,8 @@ Partial Public Class Form1
         For Each bt As BleachTypes In GetBleachTypes()
             Dim pnl As jBleachTypePanel = GetPanel(bt)
             For Each txtbox In pnl.BleachControls.OfType(Of jDecompTextbox)
+                ' The auto-input boxes already have it from AddAutoInputHandlers above.
+                RemoveHandler txtbox.TextChanged, AddressOf textbox_TextChanged
                 AddHandler txtbox.TextChanged, AddressOf textbox_TextChanged
             Next
             For Each chkBox In pnl.BleachControls.OfType(Of CheckBox)

@@ -218,6 +218,11 @@ Public Class JobTests
     <Fact>
     Public Sub ChangeUnitsConvertsInputsLabelsAndOutputAndKeepsTheChoice()
         Try
+            ' A weight percent is converted with the specific gravity: loading it leaves no false error.
+            form.lblStatus.Text = ""
+            ChangeUnits("NaOClWtPct")
+            Assert.Equal("Series Changes Saved.", form.lblStatus.Text)
+            Assert.All({form.pnlHSLS, form.pnlDilutedHSLS, form.pnlTrad}.SelectMany(Function(p) p.BleachControls.OfType(Of Control)), Sub(c) Assert.Equal("", form.ErrorProvider1.GetError(c)))
             ChangeUnits("Cl2GPL", "Fahrenheit", "ppm", "mgPL")
             Dim naocl As jDecompTextbox = Box(BleachTypes.Traditional, "NaOClConcentration")
             Assert.Equal(Math.Round(208.41 * 70.906 / 74.44217, 2).ToString(), naocl.Text)
